@@ -1,0 +1,482 @@
+Imports System.IO
+''' <summary>
+''' Main form. Loading copies the save to "Edit.bin.temp" in the current directory. Every edit
+''' writes to that copy, Save copies it back over the opened path, and closing the form deletes it,
+''' so unsaved edits are lost.
+''' </summary>
+Public Class Form1
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        OpenFileDialog1.ShowDialog()
+        Dim filePath As String = OpenFileDialog1.FileName
+        If My.Computer.FileSystem.FileExists(filePath) Then
+            Dim filesize As Long
+            Dim BReader As BinaryReader = New BinaryReader(File.Open(filePath, FileMode.Open))
+            Dim i As Integer
+            Dim Byte1, Byte2, Byte3, Byte4 As Byte
+            Dim Hex1, Hex2, Hex3, Hex4 As Integer
+            Dim hexText1, hexText2, hexText3, hexText4 As String
+            Dim Hex_Result As String
+            Dim Dec_Result As String
+            Dim playername1, playername2, playername3, playername4 As String
+            Dim data() As Byte
+            Dim sangesdata As Char()
+            Dim finaldata As String
+
+            TextBox_Path.Text = filePath
+            filesize = 8171
+            For i = 1 To 8171
+
+                BReader.BaseStream.Seek(((i * 228) + 808), 0)
+                Byte1 = BReader.ReadByte()
+                Hex1 = Convert.ToDouble(Byte1)
+                hexText1 = Hex(Hex1)
+                BReader.BaseStream.Seek(((i * 228) + 808 + 1), 0)
+                Byte2 = BReader.ReadByte()
+                Hex2 = Convert.ToDouble(Byte2)
+                hexText2 = Hex(Hex2)
+                BReader.BaseStream.Seek(((i * 228) + 808 + 2), 0)
+                Byte3 = BReader.ReadByte()
+                Hex3 = Convert.ToDouble(Byte3)
+                hexText3 = Hex(Hex3)
+                BReader.BaseStream.Seek(((i * 228) + 808 + 3), 0)
+                Byte4 = BReader.ReadByte()
+                Hex4 = Convert.ToDouble(Byte4)
+                hexText4 = Hex(Hex4)
+                ListView_Players.Items.Add(i - 1)
+                ListView_Players.Items(i - 1).SubItems.Add("")
+                ListView_Players.Items(i - 1).SubItems.Add("")
+
+
+                playername1 = Convert.ToString(hexText1)
+                playername2 = Convert.ToString(hexText2)
+                playername3 = Convert.ToString(hexText3)
+                playername4 = Convert.ToString(hexText4)
+
+
+                If playername1 = "0" Then
+                    Hex_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + "0" + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Hex_Result
+                    BReader.BaseStream.Seek(((i * 228) + 858), 0)
+                    data = BReader.ReadBytes(26)
+                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
+                    finaldata = New String(sangesdata)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                End If
+                If playername2 = "0" Then
+                    Hex_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + "0" + hexText2 + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Hex_Result
+                    BReader.BaseStream.Seek(((i * 228) + 858), 0)
+                    data = BReader.ReadBytes(26)
+                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
+                    finaldata = New String(sangesdata)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                End If
+                If playername2 = "0" Then
+                    Hex_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + "0" + hexText2 + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Hex_Result
+                    BReader.BaseStream.Seek(((i * 228) + 858), 0)
+                    data = BReader.ReadBytes(26)
+                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
+                    finaldata = New String(sangesdata)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                End If
+                If playername1 = "0" And playername2 = "0" Then
+                    Dec_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + "0" + hexText1 + "0", 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Dec_Result
+                    BReader.BaseStream.Seek(((i * 228) + 858), 0)
+                    data = BReader.ReadBytes(26)
+                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
+                    finaldata = New String(sangesdata)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                End If
+                If playername1 <> "0" And playername2 <> "0" Then
+                    Hex_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Hex_Result
+                    BReader.BaseStream.Seek(((i * 228) + 858), 0)
+                    data = BReader.ReadBytes(26)
+                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
+                    finaldata = New String(sangesdata)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                End If
+            Next
+            BReader.Close()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Loads the list. List row r (0-based) reads record r+1, and each record is 228 bytes long.
+    ''' The id is 4 little-endian bytes at (r+1)*228+808 and the name is 26 ASCII bytes at
+    ''' (r+1)*228+858. For row 0 that puts the id at 1036 and the name at 1086.
+    ''' </summary>
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        OpenFileDialog1.ShowDialog()
+        Dim filePath As String = OpenFileDialog1.FileName
+        If My.Computer.FileSystem.FileExists(filePath) Then
+            ' All reads and writes go to the copy, so the chosen file is untouched until Save.
+            FileCopy(filePath, "Edit.bin.temp")
+            Dim tempPath As String
+            tempPath = "Edit.bin.temp"
+
+            Dim filesize As Long
+            Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
+            Dim i As Integer
+            Dim Byte1, Byte2, Byte3, Byte4 As Byte
+            Dim Hex1, Hex2, Hex3, Hex4 As Integer
+            Dim hexText1, hexText2, hexText3, hexText4 As String
+            Dim Dec_Result As String
+
+            Dim name1, name2, name3, name4 As String
+
+            Dim data() As Byte
+            Dim sangesdata As Char()
+            Dim finaldata As String
+            ' The list is cleared so a reload does not append to the old rows. Items(i - 1)
+            ' assumes the row just added sits at position i-1.
+            ListView_Players.Items.Clear()
+            TextBox_Path.Text = filePath
+            filesize = 8171
+            ' The last record's name ends at byte 1,863,872, so a shorter file makes ReadByte or
+            ' ReadBytes run past the end.
+            For i = 1 To 8171
+                BReader.BaseStream.Seek(((i * 228) + 808), 0)
+                Byte1 = BReader.ReadByte()
+                Hex1 = Convert.ToDouble(Byte1)
+                hexText1 = Hex(Hex1)
+                BReader.BaseStream.Seek(((i * 228) + 808 + 1), 0)
+                Byte2 = BReader.ReadByte()
+                Hex2 = Convert.ToDouble(Byte2)
+                hexText2 = Hex(Hex2)
+                BReader.BaseStream.Seek(((i * 228) + 808 + 2), 0)
+                Byte3 = BReader.ReadByte()
+                Hex3 = Convert.ToDouble(Byte3)
+                hexText3 = Hex(Hex3)
+                BReader.BaseStream.Seek(((i * 228) + 808 + 3), 0)
+                Byte4 = BReader.ReadByte()
+                Hex4 = Convert.ToDouble(Byte4)
+                hexText4 = Hex(Hex4)
+                ' The Index column shows the 1-based record number i, but ListViewItem.Index is
+                ' i-1. The other handlers use ListViewItem.Index for offsets.
+                ListView_Players.Items.Add(i)
+                ListView_Players.Items(i - 1).SubItems.Add("")
+                ListView_Players.Items(i - 1).SubItems.Add("")
+                name1 = Convert.ToString(hexText1.Length)
+                name2 = Convert.ToString(hexText2.Length)
+                name3 = Convert.ToString(hexText3.Length)
+                name4 = Convert.ToString(hexText4.Length)
+
+                ' Hex drops the leading zero of bytes below 0x10, so one-digit results are padded
+                ' to two digits. Without the padding, the bytes 05 01 would join as "15" instead
+                ' of "0105".
+                If name1 = "1" Then
+                    hexText1 = "0" + hexText1
+                End If
+                If name2 = "1" Then
+                    hexText2 = "0" + hexText2
+                End If
+
+                If name3 = 1 Then
+                    hexText3 = "0" + hexText3
+                End If
+                If name4 = "1" Then
+                    hexText4 = "0" + hexText4
+                End If
+                ' The bytes are joined high byte first, which reads the little-endian value. For
+                ' example, bytes 39 30 00 00 give "00003039", which is 12345. A top byte of 80 or
+                ' more gives a negative number, because a base-16 ToInt32 reads the text as two's
+                ' complement.
+                Dec_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
+                ListView_Players.Items(i - 1).SubItems.Item(2).Text = Dec_Result
+                BReader.BaseStream.Seek(((i * 228) + 858), 0)
+                data = BReader.ReadBytes(26)
+                sangesdata = System.Text.Encoding.ASCII.GetChars(data)
+                finaldata = New String(sangesdata)
+                ' ASCII turns bytes above 127 into '?', and it keeps zero padding as NUL
+                ' characters in the text.
+                ListView_Players.Items(i - 1).SubItems.Item(1).Text = finaldata
+            Next
+            BReader.Close()
+            ListView_Players.Enabled = True
+            ToolStripStatusLabel1.Text = "'" & filePath & "'  Loaded !!!"
+            ' Save is enabled only after a load, so Edit.bin.temp exists by the time it runs.
+            Button5.Enabled = True
+
+
+        End If
+    End Sub
+    ''' <summary>
+    ''' Stores the source row position. An empty box means nothing has been copied, and the
+    ''' MouseClick handler uses this to enable Paste.
+    ''' </summary>
+    Private Sub CopyPlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyPlayerToolStripMenuItem.Click
+        Dim selectedIndex As String = ListView_Players.SelectedItems.Item(0).Index
+        TextBox_Copying.Text = selectedIndex
+    End Sub
+
+    ''' <summary>
+    ''' Copies 224 bytes starting at row*228+1040, which is 4 bytes after the id at row*228+1036.
+    ''' The target therefore keeps its own id, and 4+224 covers the whole 228-byte record. The name
+    ''' at row*228+1086 is 46 bytes into that block.
+    ''' </summary>
+    Private Sub PastPlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PastPlayerToolStripMenuItem.Click
+        Dim playername_index As String = ListView_Players.SelectedItems.Item(0).SubItems.Item(1).Text
+        Dim tempPath As String
+        tempPath = "Edit.bin.temp"
+        Dim copy As String = TextBox_Copying.Text
+        ' This is the row's current position in the list. It matches the record number only while
+        ' the rows stay in load order, and sorting changes it.
+        Dim past As String = ListView_Players.SelectedItems.Item(0).Index
+        Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
+        BReader.BaseStream.Seek(((copy * 228) + 1040), 0)
+        Dim data() As Byte
+        data = BReader.ReadBytes(224)
+        BReader.BaseStream.Seek(((copy * 228) + 1086), 0)
+        Dim data1() As Byte
+        data1 = BReader.ReadBytes(26)
+        Dim sangesdata As Char()
+        Dim finaldata As String
+        sangesdata = System.Text.Encoding.ASCII.GetChars(data1)
+        finaldata = New String(sangesdata)
+        ' The reader is closed before the writer opens. File.Open without a share argument opens
+        ' the file exclusively, so a second open on the same file fails while the first is still
+        ' open.
+        BReader.Close()
+        TextBox1.Text = (past * 228) + 1040
+        Dim writePath As String
+        writePath = "Edit.bin.temp"
+        Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(writePath, FileMode.Open))
+        BWriter.BaseStream.Seek(((past * 228) + 1040), 0)
+        BWriter.Write(data)
+        ' Only the name column is updated, because the id bytes are not copied.
+        ListView_Players.SelectedItems.Item(0).SubItems.Item(1).Text = finaldata
+        BWriter.Close()
+        ToolStripStatusLabel1.Text = "'" & playername_index & "Replaced With " & finaldata & "'"
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim tempPath As String
+        tempPath = "Edit.bin.temp"
+        Dim copy As String = TextBox_Copying.Text
+        Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
+        BReader.BaseStream.Seek(((copy * 228) + 1040), 0)
+        Dim data() As Byte
+        data = BReader.ReadBytes(224)
+        BReader.Close()
+        Dim outputPath As String
+        outputPath = "C:\Users\Evsanor\Desktop\Test.txt"
+        Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(outputPath, FileMode.Open))
+        BWriter.BaseStream.Write(data, 0, 224)
+        BWriter.Close()
+    End Sub
+    Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        ' File.Delete does not throw when the file is missing, so closing without loading is fine.
+        File.Delete("Edit.bin.temp")
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        FolderBrowserDialog1.ShowDialog()
+        TextBox_ExportPlayerPath.Text = FolderBrowserDialog1.SelectedPath
+    End Sub
+
+    ''' <summary>
+    ''' Each exported file is named after the row's Player Id column plus ".P2012Player".
+    ''' FileMode.CreateNew throws IOException if that file already exists, so exporting the same
+    ''' player twice to one folder fails.
+    ''' </summary>
+    Private Sub ExportPlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportPlayerToolStripMenuItem.Click
+        If TextBox_ExportPlayerPath.Text = "" Then
+            MsgBox("You Must Select 'Players Export Path' First", 0, "Notic")
+        End If
+        If TextBox_ExportPlayerPath.Text <> "" Then
+            Dim i As Integer
+            Dim tempPath, playerIndex, exportFolder, playerId As String
+            i = ListView_Players.SelectedItems.Count
+            Dim firstTempPath, extension, exportFile, firstIndex As String
+            If i > 1 Then
+                ' The upper bound is evaluated once, so reusing i as the counter works. After the
+                ' loop i is the selection count plus 1. That is why the status shows i - 1 and why
+                ' the "i = 1" branch below is skipped. With nothing selected, neither branch runs.
+                For i = 1 To i
+                    tempPath = "Edit.bin.temp"
+                    playerIndex = ListView_Players.SelectedItems.Item(i - 1).Index
+                    Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
+                    BReader.BaseStream.Seek(((playerIndex * 228) + 1040), 0)
+                    Dim data() As Byte
+                    data = BReader.ReadBytes(224)
+                    BReader.Close()
+                    exportFolder = TextBox_ExportPlayerPath.Text & "\"
+                    playerId = ListView_Players.SelectedItems.Item(i - 1).SubItems.Item(2).Text
+                    extension = ".P2012Player"
+                    exportFile = exportFolder & playerId & extension
+                    ' The file holds only the 224-byte block, without the id. Import writes it
+                    ' back at +1040.
+                    Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(exportFile, FileMode.CreateNew))
+                    BWriter.BaseStream.Seek(0, 0)
+                    BWriter.Write(data)
+                    BWriter.Close()
+                Next
+                ToolStripStatusLabel1.Text = "'" & i - 1 & "'  Player Exported !!!"
+            End If
+            If i = 1 Then
+                firstIndex = ListView_Players.SelectedItems.Item(0).Index
+                firstTempPath = "Edit.bin.temp"
+                Dim BReader As BinaryReader = New BinaryReader(File.Open(firstTempPath, FileMode.Open))
+                BReader.BaseStream.Seek(((firstIndex * 228) + 1040), 0)
+                Dim data() As Byte
+                data = BReader.ReadBytes(224)
+                BReader.Close()
+                exportFolder = TextBox_ExportPlayerPath.Text & "\"
+                playerId = ListView_Players.SelectedItems.Item(i - 1).SubItems.Item(2).Text
+                extension = ".P2012Player"
+                exportFile = exportFolder & playerId & extension
+                Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(exportFile, FileMode.CreateNew))
+                BWriter.BaseStream.Seek(0, 0)
+                BWriter.Write(data)
+                BWriter.Close()
+                ToolStripStatusLabel1.Text = "'1'  Player Exported !!!"
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Items 0 and 1 are Copy and Paste, in designer order. Both act on a single row, so they are
+    ''' disabled when more than one row is selected.
+    ''' </summary>
+    Private Sub ListView_Players_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView_Players.MouseClick
+        If TextBox_Copying.Text = "" Then
+            ContextMenuStrip1.Items.Item(1).Enabled = False
+        End If
+
+        If TextBox_Copying.Text <> "" And TextBox_Copying.Text <> "" Then
+            ContextMenuStrip1.Items.Item(1).Enabled = True
+        End If
+        If ListView_Players.SelectedItems.Count = 1 Then
+            ContextMenuStrip1.Items.Item(0).Enabled = True
+        End If
+        If ListView_Players.SelectedItems.Count > 1 Then
+            ContextMenuStrip1.Items.Item(0).Enabled = False
+            ContextMenuStrip1.Items.Item(1).Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' With several rows selected, each row looks in the chosen folder for "&lt;its
+    ''' id&gt;.P2012Player", and rows without a file are skipped. With one row selected, the user
+    ''' picks any file. Zero rows selected does nothing.
+    ''' </summary>
+    Private Sub ImportPlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportPlayerToolStripMenuItem.Click
+        Dim i As Integer
+        i = ListView_Players.SelectedItems.Count
+        If i > 1 Then
+            FolderBrowserDialog2.ShowDialog()
+            For i = 1 To i
+                Dim Path, fullpath, index, playername, playernameadding As String
+                Path = FolderBrowserDialog2.SelectedPath & "\"
+                index = ListView_Players.SelectedItems.Item(i - 1).Index
+                playername = ListView_Players.SelectedItems.Item(i - 1).SubItems.Item(2).Text
+                playernameadding = ".P2012Player"
+                fullpath = Path & playername & playernameadding
+                Dim sangesdata() As Char
+                Dim data() As Byte
+                Dim data1() As Byte
+                Dim BReader As BinaryReader
+                Dim BWriter As BinaryWriter
+                Dim tempPath As String
+                If My.Computer.FileSystem.FileExists(fullpath) Then
+                    BReader = New BinaryReader(File.Open(fullpath, FileMode.Open))
+                    BReader.BaseStream.Seek(0, 0)
+                    ' A file shorter than 224 bytes gives fewer bytes here. Only those bytes are
+                    ' written, and the rest of the block keeps its old content.
+                    data = BReader.ReadBytes(224)
+                    ' Offset 46 is the name position inside the block (1086 - 1040).
+                    BReader.BaseStream.Seek(46, 0)
+                    data1 = BReader.ReadBytes(26)
+                    sangesdata = System.Text.Encoding.ASCII.GetChars(data1)
+                    BReader.Close()
+                    ListView_Players.SelectedItems.Item(i - 1).SubItems.Item(1).Text = New String(sangesdata)
+                    tempPath = "Edit.bin.temp"
+                    BWriter = New BinaryWriter(File.Open(tempPath, FileMode.Open))
+                    BWriter.BaseStream.Seek(((index * 228) + 1040), 0)
+                    BWriter.Write(data)
+                    BWriter.Close()
+                End If
+            Next
+            ToolStripStatusLabel1.Text = "'" & i - 1 & "'  Player Imported !!!"
+        End If
+        If i = 1 Then
+            Dim index As String
+            index = ListView_Players.SelectedItems.Item(0).Index
+            OpenFileDialog2.ShowDialog()
+            Dim PathAndName As String = OpenFileDialog2.FileName
+            If My.Computer.FileSystem.FileExists(PathAndName) Then
+                Dim BReader As BinaryReader = New BinaryReader(File.Open(PathAndName, FileMode.Open))
+                BReader.BaseStream.Seek(0, 0)
+                Dim data() As Byte
+                data = BReader.ReadBytes(224)
+                BReader.BaseStream.Seek(46, 0)
+                Dim data1() As Byte
+                data1 = BReader.ReadBytes(26)
+                BReader.Close()
+                Dim sangesdata As Char()
+                sangesdata = System.Text.Encoding.ASCII.GetChars(data1)
+                ListView_Players.SelectedItems.Item(0).SubItems.Item(1).Text = New String(sangesdata)
+                Dim tempPath As String
+                tempPath = "Edit.bin.temp"
+                Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(tempPath, FileMode.Open))
+                BWriter.BaseStream.Seek(((index * 228) + 1040), 0)
+                BWriter.Write(data)
+                BWriter.Close()
+                ToolStripStatusLabel1.Text = "'1'  Player Imported !!!"
+            End If
+        End If
+
+    End Sub
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Dim name As String
+        Dim tempPath As String = "Edit.bin.temp"
+        name = TextBox_Path.Text
+        Dim data() As Byte = File.ReadAllBytes(tempPath)
+        ' Overwrites the path shown in TextBox_Path with the working copy.
+        File.WriteAllBytes(name, data)
+        ToolStripStatusLabel1.Text = "'" & name & "' Saved !!!"
+    End Sub
+    Private m_SortingColumn As ColumnHeader
+    ''' <summary>
+    ''' The header text is prefixed "&gt; " for ascending and "&lt; " for descending. Clicking the
+    ''' same column again flips the order, and a different column starts ascending.
+    ''' </summary>
+    Private Sub ListView_Players_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView_Players.ColumnClick
+        Dim new_sorting_column As ColumnHeader = ListView_Players.Columns(e.Column)
+        Dim sort_order As System.Windows.Forms.SortOrder
+        If m_SortingColumn Is Nothing Then
+            sort_order = System.Windows.Forms.SortOrder.Ascending
+        Else
+            If new_sorting_column.Equals(m_SortingColumn) Then
+                If m_SortingColumn.Text.StartsWith("> ") Then
+                    sort_order = System.Windows.Forms.SortOrder.Descending
+                Else
+                    sort_order = System.Windows.Forms.SortOrder.Ascending
+                End If
+            Else
+                sort_order = System.Windows.Forms.SortOrder.Ascending
+            End If
+
+            ' Strips the two-character prefix from the previous column before the new one is
+            ' marked. Header text must keep that prefix, or Substring(2) would cut the real title.
+            m_SortingColumn.Text = _
+              m_SortingColumn.Text.Substring(2)
+        End If
+
+        m_SortingColumn = new_sorting_column
+
+        If sort_order = System.Windows.Forms.SortOrder.Ascending _
+        Then
+            m_SortingColumn.Text = "> " & m_SortingColumn.Text
+        Else
+            m_SortingColumn.Text = "< " & m_SortingColumn.Text
+        End If
+
+        ListView_Players.ListViewItemSorter = New clsListviewSorter(e.Column, sort_order)
+        ListView_Players.Sort()
+    End Sub
+End Class
