@@ -131,9 +131,11 @@ Public Class Form1
             Dim data() As Byte
             Dim sangesdata As Char()
             Dim finaldata As String
-            ' The list is cleared so a reload does not append to the old rows. Items(i - 1)
-            ' assumes the row just added sits at position i-1.
+            ' The list is cleared, and its sorter dropped, so a reload does not append to the old
+            ' rows and the row just added sits at position i-1. The list is redrawn once, at the end.
             ListView_Players.Items.Clear()
+            ListView_Players.ListViewItemSorter = Nothing
+            ListView_Players.BeginUpdate()
             TextBox_Path.Text = filePath
             filesize = 8171
             ' The last record's name ends at byte 1,863,872, so a shorter file makes ReadByte or
@@ -195,6 +197,7 @@ Public Class Form1
                 ' characters in the text.
                 ListView_Players.Items(i - 1).SubItems.Item(1).Text = finaldata
             Next
+            ListView_Players.EndUpdate()
             BReader.Close()
             ListView_Players.Enabled = True
             ToolStripStatusLabel1.Text = "'" & filePath & "'  Loaded !!!"

@@ -81,6 +81,14 @@ Module Helpers
         GetType(ListView).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ListView_Players, {args})
     End Sub
 
+    ''' <summary>Copy Player on the row at one list position, Paste Player on another.</summary>
+    Sub CopyPaste(ByVal form As Form1, ByVal source As Integer, ByVal target As Integer)
+        SelectRows(form, source)
+        form.CopyPlayerToolStripMenuItem.PerformClick()
+        SelectRows(form, target)
+        form.PastPlayerToolStripMenuItem.PerformClick()
+    End Sub
+
     Sub SelectRows(ByVal form As Form1, ByVal ParamArray positions() As Integer)
         form.ListView_Players.SelectedItems.Clear()
         For Each position As Integer In positions
