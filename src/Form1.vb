@@ -157,8 +157,8 @@ Public Class Form1
                 Byte4 = BReader.ReadByte()
                 Hex4 = Convert.ToDouble(Byte4)
                 hexText4 = Hex(Hex4)
-                ' The Index column shows the 1-based record number i, but ListViewItem.Index is
-                ' i-1. The other handlers use ListViewItem.Index for offsets.
+                ' The Index column shows the 1-based record number i. The other handlers take i-1
+                ' from it for offsets, so they find the row's record in any order.
                 ListView_Players.Items.Add(i)
                 ListView_Players.Items(i - 1).SubItems.Add("")
                 ListView_Players.Items(i - 1).SubItems.Add("")
@@ -208,11 +208,11 @@ Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' Stores the source row position. An empty box means nothing has been copied, and the
+    ''' Stores the source row's record, its Index less 1. An empty box means nothing is copied, and the
     ''' MouseClick handler uses this to enable Paste.
     ''' </summary>
     Private Sub CopyPlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyPlayerToolStripMenuItem.Click
-        Dim selectedIndex As String = ListView_Players.SelectedItems.Item(0).Index
+        Dim selectedIndex As String = ListView_Players.SelectedItems.Item(0).Text - 1
         TextBox_Copying.Text = selectedIndex
     End Sub
 
@@ -226,9 +226,8 @@ Public Class Form1
         Dim tempPath As String
         tempPath = "Edit.bin.temp"
         Dim copy As String = TextBox_Copying.Text
-        ' This is the row's current position in the list. It matches the record number only while
-        ' the rows stay in load order, and sorting changes it.
-        Dim past As String = ListView_Players.SelectedItems.Item(0).Index
+        ' The row's record, from its Index column, so it holds after a sort.
+        Dim past As String = ListView_Players.SelectedItems.Item(0).Text - 1
         Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
         BReader.BaseStream.Seek(((copy * 228) + 1040), 0)
         Dim data() As Byte
@@ -301,7 +300,7 @@ Public Class Form1
                 ' the "i = 1" branch below is skipped. With nothing selected, neither branch runs.
                 For i = 1 To i
                     tempPath = "Edit.bin.temp"
-                    playerIndex = ListView_Players.SelectedItems.Item(i - 1).Index
+                    playerIndex = ListView_Players.SelectedItems.Item(i - 1).Text - 1
                     Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
                     BReader.BaseStream.Seek(((playerIndex * 228) + 1040), 0)
                     Dim data() As Byte
@@ -321,7 +320,7 @@ Public Class Form1
                 ToolStripStatusLabel1.Text = "'" & i - 1 & "'  Player Exported !!!"
             End If
             If i = 1 Then
-                firstIndex = ListView_Players.SelectedItems.Item(0).Index
+                firstIndex = ListView_Players.SelectedItems.Item(0).Text - 1
                 firstTempPath = "Edit.bin.temp"
                 Dim BReader As BinaryReader = New BinaryReader(File.Open(firstTempPath, FileMode.Open))
                 BReader.BaseStream.Seek(((firstIndex * 228) + 1040), 0)
@@ -375,7 +374,7 @@ Public Class Form1
             For i = 1 To i
                 Dim Path, fullpath, index, playername, playernameadding As String
                 Path = FolderBrowserDialog2.SelectedPath & "\"
-                index = ListView_Players.SelectedItems.Item(i - 1).Index
+                index = ListView_Players.SelectedItems.Item(i - 1).Text - 1
                 playername = ListView_Players.SelectedItems.Item(i - 1).SubItems.Item(2).Text
                 playernameadding = ".P2012Player"
                 fullpath = Path & playername & playernameadding
@@ -408,7 +407,7 @@ Public Class Form1
         End If
         If i = 1 Then
             Dim index As String
-            index = ListView_Players.SelectedItems.Item(0).Index
+            index = ListView_Players.SelectedItems.Item(0).Text - 1
             OpenFileDialog2.ShowDialog()
             Dim PathAndName As String = OpenFileDialog2.FileName
             If My.Computer.FileSystem.FileExists(PathAndName) Then

@@ -42,21 +42,24 @@ Module Helpers
 
     ''' <summary>
     ''' Runs the action, and clicks the button of this text on the newest open form, the modal
-    ''' dialog that the action opens.
+    ''' dialog that the action opens. Returns whether that dialog came.
     ''' </summary>
-    Sub Answer(ByVal buttonText As String, ByVal action As Action)
+    Function Answer(ByVal buttonText As String, ByVal action As Action) As Boolean
         Dim timer As New Timer With {.Interval = 300}
+        Dim answered As Boolean
         AddHandler timer.Tick, Sub()
                                    Dim button As Button = FindButton(Application.OpenForms(Application.OpenForms.Count - 1), buttonText)
                                    If button IsNot Nothing Then
                                        timer.Stop()
+                                       answered = True
                                        button.PerformClick()
                                    End If
                                End Sub
         timer.Start()
         action()
         timer.Stop()
-    End Sub
+        Return answered
+    End Function
 
     Private Function FindButton(ByVal parent As Control, ByVal buttonText As String) As Button
         For Each child As Control In parent.Controls
