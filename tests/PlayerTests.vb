@@ -13,24 +13,28 @@ Public Class PlayerTests
         Return CInt(form.ListView_Players.Items(position).Text) - 1
     End Function
 
+    Private Sub RightClickList()
+        Raise(form, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+    End Sub
+
     <Fact>
     Sub PasteTakesTheCopiedPlayersBlockAndKeepsItsId()
         SelectRows(form, 0)
-        Raise(form, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        RightClickList()
         Assert.True(form.CopyPlayerToolStripMenuItem.Enabled)
         Assert.False(form.PastPlayerToolStripMenuItem.Enabled)
         SelectRows(form, 0, 1)
-        Raise(form, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        RightClickList()
         Assert.False(form.CopyPlayerToolStripMenuItem.Enabled)
         Assert.False(form.PastPlayerToolStripMenuItem.Enabled)
 
         Raise(form, "OnColumnClick", New ColumnClickEventArgs(1))
         Dim source As Integer = Record(1), target As Integer = Record(2)
         SelectRows(form, 1)
-        Raise(form, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        RightClickList()
         form.CopyPlayerToolStripMenuItem.PerformClick()
         SelectRows(form, 2)
-        Raise(form, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+        RightClickList()
         Assert.True(form.PastPlayerToolStripMenuItem.Enabled)
         form.PastPlayerToolStripMenuItem.PerformClick()
 
