@@ -208,7 +208,7 @@ Public Class Form1
         End If
     End Sub
     ''' <summary>
-    ''' Stores the source row's record, its Index less 1. An empty box means nothing is copied, and the
+    ''' Stores the source row's record. An empty box means nothing has been copied, and the
     ''' MouseClick handler uses this to enable Paste.
     ''' </summary>
     Private Sub CopyPlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyPlayerToolStripMenuItem.Click

@@ -21,9 +21,7 @@ Module Helpers
     ''' has its id at r*228+1036, its 224-byte block at r*228+1040 and its name at r*228+1086.
     ''' </summary>
     Function MakeEditBin() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(folder)
-        Directory.SetCurrentDirectory(folder)
+        Directory.SetCurrentDirectory(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName)
         Dim data(1036 + Rows * 228 - 1) As Byte
         For r As Integer = 0 To Rows - 1
             BitConverter.GetBytes(IdOf(r)).CopyTo(data, r * 228 + 1036)
@@ -32,8 +30,8 @@ Module Helpers
             Next
             Text.Encoding.ASCII.GetBytes(PlayerName(r).PadRight(26, ChrW(0))).CopyTo(data, r * 228 + 1086)
         Next
-        File.WriteAllBytes(Path.Combine(folder, "Edit.bin"), data)
-        Return Path.Combine(folder, "Edit.bin")
+        File.WriteAllBytes("Edit.bin", data)
+        Return Path.GetFullPath("Edit.bin")
     End Function
 
     Function Block(ByVal data() As Byte, ByVal row As Integer) As Byte()
@@ -82,14 +80,6 @@ Module Helpers
     ''' <summary>Raises a protected event handler of the list, such as a header or mouse click.</summary>
     Sub Raise(ByVal form As Form1, ByVal handler As String, ByVal args As EventArgs)
         GetType(ListView).GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ListView_Players, {args})
-    End Sub
-
-    ''' <summary>Copy Player on the row at one list position, Paste Player on another.</summary>
-    Sub CopyPaste(ByVal form As Form1, ByVal source As Integer, ByVal target As Integer)
-        SelectRows(form, source)
-        form.CopyPlayerToolStripMenuItem.PerformClick()
-        SelectRows(form, target)
-        form.PastPlayerToolStripMenuItem.PerformClick()
     End Sub
 
     Sub SelectRows(ByVal form As Form1, ByVal ParamArray positions() As Integer)

@@ -61,6 +61,14 @@ Public Class LoadTests
         Assert.Equal(original, File.ReadAllBytes(filePath))
     End Sub
 
+    ''' <summary>Copy Player on the row at one list position, Paste Player on another.</summary>
+    Private Sub CopyPaste(ByVal form As Form1, ByVal source As Integer, ByVal target As Integer)
+        SelectRows(form, source)
+        form.CopyPlayerToolStripMenuItem.PerformClick()
+        SelectRows(form, target)
+        form.PastPlayerToolStripMenuItem.PerformClick()
+    End Sub
+
     Private Sub AssertRowsHoldTheirRecords(ByVal form As Form1)
         For Each r As Integer In {0, 1, 4000, Rows - 1}
             Dim item As ListViewItem = form.ListView_Players.Items(r)
