@@ -10,6 +10,9 @@ Public Class Form1
         OpenFileDialog1.ShowDialog()
         Dim filePath As String = OpenFileDialog1.FileName
         If My.Computer.FileSystem.FileExists(filePath) Then
+            ' Like the EDIT.bin loader, the chosen file becomes the working copy that Save writes
+            ' back.
+            FileCopy(filePath, "Edit.bin.temp")
             Dim filesize As Long
             Dim BReader As BinaryReader = New BinaryReader(File.Open(filePath, FileMode.Open))
             Dim i As Integer
@@ -23,6 +26,10 @@ Public Class Form1
             Dim sangesdata As Char()
             Dim finaldata As String
 
+            ' The list is cleared and its sorter dropped, so each row added sits at i-1.
+            ListView_Players.Items.Clear()
+            ListView_Players.ListViewItemSorter = Nothing
+            ListView_Players.BeginUpdate()
             TextBox_Path.Text = filePath
             filesize = 8171
             For i = 1 To 8171
@@ -30,24 +37,26 @@ Public Class Form1
                 BReader.BaseStream.Seek(((i * 228) + 808), 0)
                 Byte1 = BReader.ReadByte()
                 Hex1 = Convert.ToDouble(Byte1)
-                hexText1 = Hex(Hex1)
+                hexText1 = Hex(Hex1).PadLeft(2, "0"c)
                 BReader.BaseStream.Seek(((i * 228) + 808 + 1), 0)
                 Byte2 = BReader.ReadByte()
                 Hex2 = Convert.ToDouble(Byte2)
-                hexText2 = Hex(Hex2)
+                hexText2 = Hex(Hex2).PadLeft(2, "0"c)
                 BReader.BaseStream.Seek(((i * 228) + 808 + 2), 0)
                 Byte3 = BReader.ReadByte()
                 Hex3 = Convert.ToDouble(Byte3)
-                hexText3 = Hex(Hex3)
+                hexText3 = Hex(Hex3).PadLeft(2, "0"c)
                 BReader.BaseStream.Seek(((i * 228) + 808 + 3), 0)
                 Byte4 = BReader.ReadByte()
                 Hex4 = Convert.ToDouble(Byte4)
-                hexText4 = Hex(Hex4)
-                ListView_Players.Items.Add(i - 1)
+                hexText4 = Hex(Hex4).PadLeft(2, "0"c)
+                ListView_Players.Items.Add(i)
                 ListView_Players.Items(i - 1).SubItems.Add("")
                 ListView_Players.Items(i - 1).SubItems.Add("")
 
 
+                ' Each byte is padded to two hex digits, so none reads "0" and the last branch below
+                ' joins the id.
                 playername1 = Convert.ToString(hexText1)
                 playername2 = Convert.ToString(hexText2)
                 playername3 = Convert.ToString(hexText3)
@@ -92,14 +101,15 @@ Public Class Form1
                 End If
                 If playername1 <> "0" And playername2 <> "0" Then
                     Hex_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
-                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Hex_Result
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = Hex_Result
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
                     data = BReader.ReadBytes(26)
                     sangesdata = System.Text.Encoding.ASCII.GetChars(data)
                     finaldata = New String(sangesdata)
-                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = finaldata
                 End If
             Next
+            ListView_Players.EndUpdate()
             BReader.Close()
         End If
     End Sub

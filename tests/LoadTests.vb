@@ -61,6 +61,26 @@ Public Class LoadTests
         Assert.Equal(original, File.ReadAllBytes(filePath))
     End Sub
 
+    ''' <summary>Button1 is hidden, so the test shows it before clicking.</summary>
+    <Fact>
+    Sub TheFirstButtonReloadsTheListAndSaveKeepsItsFile()
+        Dim filePath As String = MakeEditBin()
+        Dim original() As Byte = File.ReadAllBytes(filePath)
+        Dim form As Form1 = LoadedForm(filePath)
+        CopyPaste(form, 3, 5)
+        Raise(form, "OnColumnClick", New ColumnClickEventArgs(2))
+        Dim other As String = Path.GetFullPath("Other.bin")
+        File.Copy(filePath, other)
+        form.OpenFileDialog1.FileName = other
+        form.Button1.Visible = True
+        Answer("Open", AddressOf form.Button1.PerformClick)
+        Assert.Equal(Rows, form.ListView_Players.Items.Count)
+        AssertRowsHoldTheirRecords(form)
+        form.Button5.PerformClick()
+        Assert.Equal(original, File.ReadAllBytes(other))
+        form.Close()
+    End Sub
+
     ''' <summary>Copy Player on the row at one list position, Paste Player on another.</summary>
     Private Sub CopyPaste(ByVal form As Form1, ByVal source As Integer, ByVal target As Integer)
         SelectRows(form, source)
@@ -70,7 +90,7 @@ Public Class LoadTests
     End Sub
 
     Private Sub AssertRowsHoldTheirRecords(ByVal form As Form1)
-        For Each r As Integer In {0, 1, 4000, Rows - 1}
+        For r As Integer = 0 To Rows - 1
             Dim item As ListViewItem = form.ListView_Players.Items(r)
             Assert.Equal(CStr(r + 1), item.Text)
             Assert.Equal(PlayerName(r), item.SubItems(1).Text.TrimEnd(ChrW(0)))
