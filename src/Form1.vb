@@ -275,8 +275,9 @@ Public Class Form1
         data = BReader.ReadBytes(224)
         BReader.Close()
         Dim outputPath As String
-        outputPath = "C:\Users\Evsanor\Desktop\Test.txt"
-        Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(outputPath, FileMode.Open))
+        ' Beside the working copy, in the current folder; Create makes the file or empties it.
+        outputPath = "Test.txt"
+        Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(outputPath, FileMode.Create))
         BWriter.BaseStream.Write(data, 0, 224)
         BWriter.Close()
     End Sub

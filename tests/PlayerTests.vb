@@ -42,6 +42,9 @@ Public Class PlayerTests
         Assert.Equal(Block(original, source), Block(edited, target))
         Assert.Equal(IdOf(target), BitConverter.ToInt32(edited, target * 228 + 1036))
         Assert.Equal(PlayerName(source), form.ListView_Players.SelectedItems(0).SubItems(1).Text.TrimEnd(ChrW(0)))
+        form.Button3.Visible = True
+        form.Button3.PerformClick()
+        Assert.Equal(Block(original, source), File.ReadAllBytes("Test.txt"))
         form.Close()
     End Sub
 
