@@ -148,67 +148,71 @@ Public Class Form1
             ListView_Players.BeginUpdate()
             TextBox_Path.Text = filePath
             filesize = 8171
-            ' The last record's name ends at byte 1,863,872, so a shorter file makes ReadByte or
-            ' ReadBytes run past the end.
-            For i = 1 To 8171
-                BReader.BaseStream.Seek(((i * 228) + 808), 0)
-                Byte1 = BReader.ReadByte()
-                Hex1 = Convert.ToDouble(Byte1)
-                hexText1 = Hex(Hex1)
-                BReader.BaseStream.Seek(((i * 228) + 808 + 1), 0)
-                Byte2 = BReader.ReadByte()
-                Hex2 = Convert.ToDouble(Byte2)
-                hexText2 = Hex(Hex2)
-                BReader.BaseStream.Seek(((i * 228) + 808 + 2), 0)
-                Byte3 = BReader.ReadByte()
-                Hex3 = Convert.ToDouble(Byte3)
-                hexText3 = Hex(Hex3)
-                BReader.BaseStream.Seek(((i * 228) + 808 + 3), 0)
-                Byte4 = BReader.ReadByte()
-                Hex4 = Convert.ToDouble(Byte4)
-                hexText4 = Hex(Hex4)
-                ' The Index column shows the 1-based record number i. The other handlers take i-1
-                ' from it for offsets, so they find the row's record in any order.
-                ListView_Players.Items.Add(i)
-                ListView_Players.Items(i - 1).SubItems.Add("")
-                ListView_Players.Items(i - 1).SubItems.Add("")
-                name1 = Convert.ToString(hexText1.Length)
-                name2 = Convert.ToString(hexText2.Length)
-                name3 = Convert.ToString(hexText3.Length)
-                name4 = Convert.ToString(hexText4.Length)
+            Try
+                ' The last record's name ends at byte 1,863,872, so a shorter file makes ReadByte or
+                ' ReadBytes run past the end. Finally still closes the working copy and redraws the
+                ' list.
+                For i = 1 To 8171
+                    BReader.BaseStream.Seek(((i * 228) + 808), 0)
+                    Byte1 = BReader.ReadByte()
+                    Hex1 = Convert.ToDouble(Byte1)
+                    hexText1 = Hex(Hex1)
+                    BReader.BaseStream.Seek(((i * 228) + 808 + 1), 0)
+                    Byte2 = BReader.ReadByte()
+                    Hex2 = Convert.ToDouble(Byte2)
+                    hexText2 = Hex(Hex2)
+                    BReader.BaseStream.Seek(((i * 228) + 808 + 2), 0)
+                    Byte3 = BReader.ReadByte()
+                    Hex3 = Convert.ToDouble(Byte3)
+                    hexText3 = Hex(Hex3)
+                    BReader.BaseStream.Seek(((i * 228) + 808 + 3), 0)
+                    Byte4 = BReader.ReadByte()
+                    Hex4 = Convert.ToDouble(Byte4)
+                    hexText4 = Hex(Hex4)
+                    ' The Index column shows the 1-based record number i. The other handlers take i-1
+                    ' from it for offsets, so they find the row's record in any order.
+                    ListView_Players.Items.Add(i)
+                    ListView_Players.Items(i - 1).SubItems.Add("")
+                    ListView_Players.Items(i - 1).SubItems.Add("")
+                    name1 = Convert.ToString(hexText1.Length)
+                    name2 = Convert.ToString(hexText2.Length)
+                    name3 = Convert.ToString(hexText3.Length)
+                    name4 = Convert.ToString(hexText4.Length)
 
-                ' Hex drops the leading zero of bytes below 0x10, so one-digit results are padded
-                ' to two digits. Without the padding, the bytes 05 01 would join as "15" instead
-                ' of "0105".
-                If name1 = "1" Then
-                    hexText1 = "0" + hexText1
-                End If
-                If name2 = "1" Then
-                    hexText2 = "0" + hexText2
-                End If
+                    ' Hex drops the leading zero of bytes below 0x10, so one-digit results are padded
+                    ' to two digits. Without the padding, the bytes 05 01 would join as "15" instead
+                    ' of "0105".
+                    If name1 = "1" Then
+                        hexText1 = "0" + hexText1
+                    End If
+                    If name2 = "1" Then
+                        hexText2 = "0" + hexText2
+                    End If
 
-                If name3 = 1 Then
-                    hexText3 = "0" + hexText3
-                End If
-                If name4 = "1" Then
-                    hexText4 = "0" + hexText4
-                End If
-                ' The bytes are joined high byte first, which reads the little-endian value. For
-                ' example, bytes 39 30 00 00 give "00003039", which is 12345. A top byte of 80 or
-                ' more gives a negative number, because a base-16 ToInt32 reads the text as two's
-                ' complement.
-                Dec_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
-                ListView_Players.Items(i - 1).SubItems.Item(2).Text = Dec_Result
-                BReader.BaseStream.Seek(((i * 228) + 858), 0)
-                data = BReader.ReadBytes(26)
-                sangesdata = System.Text.Encoding.ASCII.GetChars(data)
-                finaldata = New String(sangesdata)
-                ' ASCII turns bytes above 127 into '?', and it keeps zero padding as NUL
-                ' characters in the text.
-                ListView_Players.Items(i - 1).SubItems.Item(1).Text = finaldata
-            Next
-            ListView_Players.EndUpdate()
-            BReader.Close()
+                    If name3 = 1 Then
+                        hexText3 = "0" + hexText3
+                    End If
+                    If name4 = "1" Then
+                        hexText4 = "0" + hexText4
+                    End If
+                    ' The bytes are joined high byte first, which reads the little-endian value. For
+                    ' example, bytes 39 30 00 00 give "00003039", which is 12345. A top byte of 80 or
+                    ' more gives a negative number, because a base-16 ToInt32 reads the text as two's
+                    ' complement.
+                    Dec_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = Dec_Result
+                    BReader.BaseStream.Seek(((i * 228) + 858), 0)
+                    data = BReader.ReadBytes(26)
+                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
+                    finaldata = New String(sangesdata)
+                    ' ASCII turns bytes above 127 into '?', and it keeps zero padding as NUL
+                    ' characters in the text.
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = finaldata
+                Next
+            Finally
+                ListView_Players.EndUpdate()
+                BReader.Close()
+            End Try
             ListView_Players.Enabled = True
             ToolStripStatusLabel1.Text = "'" & filePath & "'  Loaded !!!"
             ' Save is enabled only after a load, so Edit.bin.temp exists by the time it runs.
