@@ -13,25 +13,24 @@ Public Class Form1
             ' Like the EDIT.bin loader, the chosen file becomes the working copy that Save writes
             ' back.
             FileCopy(filePath, "Edit.bin.temp")
-            Dim filesize As Long
+            Dim playerCount As Long
             Dim BReader As BinaryReader = New BinaryReader(File.Open(filePath, FileMode.Open))
             Dim i As Integer
             Dim Byte1, Byte2, Byte3, Byte4 As Byte
             Dim Hex1, Hex2, Hex3, Hex4 As Integer
             Dim hexText1, hexText2, hexText3, hexText4 As String
-            Dim Hex_Result As String
-            Dim Dec_Result As String
+            Dim playerId As String
             Dim playername1, playername2, playername3, playername4 As String
             Dim data() As Byte
-            Dim sangesdata As Char()
-            Dim finaldata As String
+            Dim nameChars As Char()
+            Dim playerName As String
 
             ' The list is cleared and its sorter dropped, so each row added sits at i-1.
             ListView_Players.Items.Clear()
             ListView_Players.ListViewItemSorter = Nothing
             ListView_Players.BeginUpdate()
             TextBox_Path.Text = filePath
-            filesize = 8171
+            playerCount = 8171
             For i = 1 To 8171
 
                 BReader.BaseStream.Seek(((i * 228) + 808), 0)
@@ -64,49 +63,49 @@ Public Class Form1
 
 
                 If playername1 = "0" Then
-                    Hex_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + "0" + hexText1, 16), 10)
-                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Hex_Result
+                    playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + "0" + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
                     data = BReader.ReadBytes(26)
-                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
-                    finaldata = New String(sangesdata)
-                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                    nameChars = System.Text.Encoding.ASCII.GetChars(data)
+                    playerName = New String(nameChars)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerName
                 End If
                 If playername2 = "0" Then
-                    Hex_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + "0" + hexText2 + hexText1, 16), 10)
-                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Hex_Result
+                    playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + "0" + hexText2 + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
                     data = BReader.ReadBytes(26)
-                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
-                    finaldata = New String(sangesdata)
-                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                    nameChars = System.Text.Encoding.ASCII.GetChars(data)
+                    playerName = New String(nameChars)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerName
                 End If
                 If playername2 = "0" Then
-                    Hex_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + "0" + hexText2 + hexText1, 16), 10)
-                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Hex_Result
+                    playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + "0" + hexText2 + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
                     data = BReader.ReadBytes(26)
-                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
-                    finaldata = New String(sangesdata)
-                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                    nameChars = System.Text.Encoding.ASCII.GetChars(data)
+                    playerName = New String(nameChars)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerName
                 End If
                 If playername1 = "0" And playername2 = "0" Then
-                    Dec_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + "0" + hexText1 + "0", 16), 10)
-                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = Dec_Result
+                    playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + "0" + hexText1 + "0", 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
                     data = BReader.ReadBytes(26)
-                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
-                    finaldata = New String(sangesdata)
-                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = finaldata
+                    nameChars = System.Text.Encoding.ASCII.GetChars(data)
+                    playerName = New String(nameChars)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerName
                 End If
                 If playername1 <> "0" And playername2 <> "0" Then
-                    Hex_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
-                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = Hex_Result
+                    playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
                     data = BReader.ReadBytes(26)
-                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
-                    finaldata = New String(sangesdata)
-                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = finaldata
+                    nameChars = System.Text.Encoding.ASCII.GetChars(data)
+                    playerName = New String(nameChars)
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerName
                 End If
             Next
             ListView_Players.EndUpdate()
@@ -128,26 +127,26 @@ Public Class Form1
             Dim tempPath As String
             tempPath = "Edit.bin.temp"
 
-            Dim filesize As Long
+            Dim playerCount As Long
             Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
             Dim i As Integer
             Dim Byte1, Byte2, Byte3, Byte4 As Byte
             Dim Hex1, Hex2, Hex3, Hex4 As Integer
             Dim hexText1, hexText2, hexText3, hexText4 As String
-            Dim Dec_Result As String
+            Dim playerId As String
 
             Dim name1, name2, name3, name4 As String
 
             Dim data() As Byte
-            Dim sangesdata As Char()
-            Dim finaldata As String
+            Dim nameChars As Char()
+            Dim playerName As String
             ' The list is cleared, and its sorter dropped, so a reload does not append to the old
             ' rows and the row just added sits at position i-1. The list is redrawn once, at the end.
             ListView_Players.Items.Clear()
             ListView_Players.ListViewItemSorter = Nothing
             ListView_Players.BeginUpdate()
             TextBox_Path.Text = filePath
-            filesize = 8171
+            playerCount = 8171
             Try
                 ' The last record's name ends at byte 1,863,872, so a shorter file makes ReadByte or
                 ' ReadBytes run past the end. Finally still closes the working copy and redraws the
@@ -199,15 +198,15 @@ Public Class Form1
                     ' example, bytes 39 30 00 00 give "00003039", which is 12345. A top byte of 80 or
                     ' more gives a negative number, because a base-16 ToInt32 reads the text as two's
                     ' complement.
-                    Dec_Result = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
-                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = Dec_Result
+                    playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
+                    ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
                     data = BReader.ReadBytes(26)
-                    sangesdata = System.Text.Encoding.ASCII.GetChars(data)
-                    finaldata = New String(sangesdata)
+                    nameChars = System.Text.Encoding.ASCII.GetChars(data)
+                    playerName = New String(nameChars)
                     ' ASCII turns bytes above 127 into '?', and it keeps zero padding as NUL
                     ' characters in the text.
-                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = finaldata
+                    ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerName
                 Next
             Finally
                 ListView_Players.EndUpdate()
@@ -236,45 +235,45 @@ Public Class Form1
     ''' at row*228+1086 is 46 bytes into that block.
     ''' </summary>
     Private Sub PastPlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PastPlayerToolStripMenuItem.Click
-        Dim playername_index As String = ListView_Players.SelectedItems.Item(0).SubItems.Item(1).Text
+        Dim replacedName As String = ListView_Players.SelectedItems.Item(0).SubItems.Item(1).Text
         Dim tempPath As String
         tempPath = "Edit.bin.temp"
-        Dim copy As String = TextBox_Copying.Text
+        Dim copyIndex As String = TextBox_Copying.Text
         ' The row's record, from its Index column, so it holds after a sort.
-        Dim past As String = ListView_Players.SelectedItems.Item(0).Text - 1
+        Dim pasteIndex As String = ListView_Players.SelectedItems.Item(0).Text - 1
         Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
-        BReader.BaseStream.Seek(((copy * 228) + 1040), 0)
+        BReader.BaseStream.Seek(((copyIndex * 228) + 1040), 0)
         Dim data() As Byte
         data = BReader.ReadBytes(224)
-        BReader.BaseStream.Seek(((copy * 228) + 1086), 0)
-        Dim data1() As Byte
-        data1 = BReader.ReadBytes(26)
-        Dim sangesdata As Char()
-        Dim finaldata As String
-        sangesdata = System.Text.Encoding.ASCII.GetChars(data1)
-        finaldata = New String(sangesdata)
+        BReader.BaseStream.Seek(((copyIndex * 228) + 1086), 0)
+        Dim nameBytes() As Byte
+        nameBytes = BReader.ReadBytes(26)
+        Dim nameChars As Char()
+        Dim playerName As String
+        nameChars = System.Text.Encoding.ASCII.GetChars(nameBytes)
+        playerName = New String(nameChars)
         ' The reader is closed before the writer opens. File.Open without a share argument opens
         ' the file exclusively, so a second open on the same file fails while the first is still
         ' open.
         BReader.Close()
-        TextBox1.Text = (past * 228) + 1040
+        TextBox1.Text = (pasteIndex * 228) + 1040
         Dim writePath As String
         writePath = "Edit.bin.temp"
         Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(writePath, FileMode.Open))
-        BWriter.BaseStream.Seek(((past * 228) + 1040), 0)
+        BWriter.BaseStream.Seek(((pasteIndex * 228) + 1040), 0)
         BWriter.Write(data)
         ' Only the name column is updated, because the id bytes are not copied.
-        ListView_Players.SelectedItems.Item(0).SubItems.Item(1).Text = finaldata
+        ListView_Players.SelectedItems.Item(0).SubItems.Item(1).Text = playerName
         BWriter.Close()
-        ToolStripStatusLabel1.Text = "'" & playername_index & "Replaced With " & finaldata & "'"
+        ToolStripStatusLabel1.Text = "'" & replacedName & "Replaced With " & playerName & "'"
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim tempPath As String
         tempPath = "Edit.bin.temp"
-        Dim copy As String = TextBox_Copying.Text
+        Dim copyIndex As String = TextBox_Copying.Text
         Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
-        BReader.BaseStream.Seek(((copy * 228) + 1040), 0)
+        BReader.BaseStream.Seek(((copyIndex * 228) + 1040), 0)
         Dim data() As Byte
         data = BReader.ReadBytes(224)
         BReader.Close()
@@ -387,33 +386,33 @@ Public Class Form1
         If i > 1 Then
             FolderBrowserDialog2.ShowDialog()
             For i = 1 To i
-                Dim Path, fullpath, index, playername, playernameadding As String
-                Path = FolderBrowserDialog2.SelectedPath & "\"
-                index = ListView_Players.SelectedItems.Item(i - 1).Text - 1
-                playername = ListView_Players.SelectedItems.Item(i - 1).SubItems.Item(2).Text
-                playernameadding = ".P2012Player"
-                fullpath = Path & playername & playernameadding
-                Dim sangesdata() As Char
+                Dim importFolder, importFile, playerIndex, playerId, extension As String
+                importFolder = FolderBrowserDialog2.SelectedPath & "\"
+                playerIndex = ListView_Players.SelectedItems.Item(i - 1).Text - 1
+                playerId = ListView_Players.SelectedItems.Item(i - 1).SubItems.Item(2).Text
+                extension = ".P2012Player"
+                importFile = importFolder & playerId & extension
+                Dim nameChars() As Char
                 Dim data() As Byte
-                Dim data1() As Byte
+                Dim nameBytes() As Byte
                 Dim BReader As BinaryReader
                 Dim BWriter As BinaryWriter
                 Dim tempPath As String
-                If My.Computer.FileSystem.FileExists(fullpath) Then
-                    BReader = New BinaryReader(File.Open(fullpath, FileMode.Open))
+                If My.Computer.FileSystem.FileExists(importFile) Then
+                    BReader = New BinaryReader(File.Open(importFile, FileMode.Open))
                     BReader.BaseStream.Seek(0, 0)
                     ' A file shorter than 224 bytes gives fewer bytes here. Only those bytes are
                     ' written, and the rest of the block keeps its old content.
                     data = BReader.ReadBytes(224)
                     ' Offset 46 is the name position inside the block (1086 - 1040).
                     BReader.BaseStream.Seek(46, 0)
-                    data1 = BReader.ReadBytes(26)
-                    sangesdata = System.Text.Encoding.ASCII.GetChars(data1)
+                    nameBytes = BReader.ReadBytes(26)
+                    nameChars = System.Text.Encoding.ASCII.GetChars(nameBytes)
                     BReader.Close()
-                    ListView_Players.SelectedItems.Item(i - 1).SubItems.Item(1).Text = New String(sangesdata)
+                    ListView_Players.SelectedItems.Item(i - 1).SubItems.Item(1).Text = New String(nameChars)
                     tempPath = "Edit.bin.temp"
                     BWriter = New BinaryWriter(File.Open(tempPath, FileMode.Open))
-                    BWriter.BaseStream.Seek(((index * 228) + 1040), 0)
+                    BWriter.BaseStream.Seek(((playerIndex * 228) + 1040), 0)
                     BWriter.Write(data)
                     BWriter.Close()
                 End If
@@ -431,12 +430,12 @@ Public Class Form1
                 Dim data() As Byte
                 data = BReader.ReadBytes(224)
                 BReader.BaseStream.Seek(46, 0)
-                Dim data1() As Byte
-                data1 = BReader.ReadBytes(26)
+                Dim nameBytes() As Byte
+                nameBytes = BReader.ReadBytes(26)
                 BReader.Close()
-                Dim sangesdata As Char()
-                sangesdata = System.Text.Encoding.ASCII.GetChars(data1)
-                ListView_Players.SelectedItems.Item(0).SubItems.Item(1).Text = New String(sangesdata)
+                Dim nameChars As Char()
+                nameChars = System.Text.Encoding.ASCII.GetChars(nameBytes)
+                ListView_Players.SelectedItems.Item(0).SubItems.Item(1).Text = New String(nameChars)
                 Dim tempPath As String
                 tempPath = "Edit.bin.temp"
                 Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(tempPath, FileMode.Open))
@@ -449,13 +448,13 @@ Public Class Form1
 
     End Sub
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim name As String
+        Dim filePath As String
         Dim tempPath As String = "Edit.bin.temp"
-        name = TextBox_Path.Text
+        filePath = TextBox_Path.Text
         Dim data() As Byte = File.ReadAllBytes(tempPath)
         ' Overwrites the path shown in TextBox_Path with the working copy.
-        File.WriteAllBytes(name, data)
-        ToolStripStatusLabel1.Text = "'" & name & "' Saved !!!"
+        File.WriteAllBytes(filePath, data)
+        ToolStripStatusLabel1.Text = "'" & filePath & "' Saved !!!"
     End Sub
     Private m_SortingColumn As ColumnHeader
     ''' <summary>
