@@ -17,10 +17,8 @@ Public Class Form1
             Dim BReader As BinaryReader = New BinaryReader(File.Open(filePath, FileMode.Open))
             Dim i As Integer
             Dim Byte1, Byte2, Byte3, Byte4 As Byte
-            Dim Hex1, Hex2, Hex3, Hex4 As Integer
             Dim hexText1, hexText2, hexText3, hexText4 As String
             Dim playerId As String
-            Dim playername1, playername2, playername3, playername4 As String
             Dim data() As Byte
             Dim nameChars As Char()
             Dim playerName As String
@@ -35,20 +33,16 @@ Public Class Form1
 
                 BReader.BaseStream.Seek(((i * 228) + 808), 0)
                 Byte1 = BReader.ReadByte()
-                Hex1 = Convert.ToDouble(Byte1)
-                hexText1 = Hex(Hex1).PadLeft(2, "0"c)
+                hexText1 = Hex(Byte1).PadLeft(2, "0"c)
                 BReader.BaseStream.Seek(((i * 228) + 808 + 1), 0)
                 Byte2 = BReader.ReadByte()
-                Hex2 = Convert.ToDouble(Byte2)
-                hexText2 = Hex(Hex2).PadLeft(2, "0"c)
+                hexText2 = Hex(Byte2).PadLeft(2, "0"c)
                 BReader.BaseStream.Seek(((i * 228) + 808 + 2), 0)
                 Byte3 = BReader.ReadByte()
-                Hex3 = Convert.ToDouble(Byte3)
-                hexText3 = Hex(Hex3).PadLeft(2, "0"c)
+                hexText3 = Hex(Byte3).PadLeft(2, "0"c)
                 BReader.BaseStream.Seek(((i * 228) + 808 + 3), 0)
                 Byte4 = BReader.ReadByte()
-                Hex4 = Convert.ToDouble(Byte4)
-                hexText4 = Hex(Hex4).PadLeft(2, "0"c)
+                hexText4 = Hex(Byte4).PadLeft(2, "0"c)
                 ListView_Players.Items.Add(i)
                 ListView_Players.Items(i - 1).SubItems.Add("")
                 ListView_Players.Items(i - 1).SubItems.Add("")
@@ -56,13 +50,7 @@ Public Class Form1
 
                 ' Each byte is padded to two hex digits, so none reads "0" and the last branch below
                 ' joins the id.
-                playername1 = Convert.ToString(hexText1)
-                playername2 = Convert.ToString(hexText2)
-                playername3 = Convert.ToString(hexText3)
-                playername4 = Convert.ToString(hexText4)
-
-
-                If playername1 = "0" Then
+                If hexText1 = "0" Then
                     playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + "0" + hexText1, 16), 10)
                     ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
@@ -71,7 +59,7 @@ Public Class Form1
                     playerName = New String(nameChars)
                     ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerName
                 End If
-                If playername2 = "0" Then
+                If hexText2 = "0" Then
                     playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + "0" + hexText2 + hexText1, 16), 10)
                     ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
@@ -80,7 +68,7 @@ Public Class Form1
                     playerName = New String(nameChars)
                     ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerName
                 End If
-                If playername2 = "0" Then
+                If hexText2 = "0" Then
                     playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + "0" + hexText2 + hexText1, 16), 10)
                     ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
@@ -89,7 +77,7 @@ Public Class Form1
                     playerName = New String(nameChars)
                     ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerName
                 End If
-                If playername1 = "0" And playername2 = "0" Then
+                If hexText1 = "0" And hexText2 = "0" Then
                     playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + "0" + hexText1 + "0", 16), 10)
                     ListView_Players.Items(i - 1).SubItems.Item(1).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
@@ -98,7 +86,7 @@ Public Class Form1
                     playerName = New String(nameChars)
                     ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerName
                 End If
-                If playername1 <> "0" And playername2 <> "0" Then
+                If hexText1 <> "0" And hexText2 <> "0" Then
                     playerId = Convert.ToString(Convert.ToInt32(hexText4 + hexText3 + hexText2 + hexText1, 16), 10)
                     ListView_Players.Items(i - 1).SubItems.Item(2).Text = playerId
                     BReader.BaseStream.Seek(((i * 228) + 858), 0)
@@ -131,11 +119,8 @@ Public Class Form1
             Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
             Dim i As Integer
             Dim Byte1, Byte2, Byte3, Byte4 As Byte
-            Dim Hex1, Hex2, Hex3, Hex4 As Integer
             Dim hexText1, hexText2, hexText3, hexText4 As String
             Dim playerId As String
-
-            Dim name1, name2, name3, name4 As String
 
             Dim data() As Byte
             Dim nameChars As Char()
@@ -154,44 +139,36 @@ Public Class Form1
                 For i = 1 To 8171
                     BReader.BaseStream.Seek(((i * 228) + 808), 0)
                     Byte1 = BReader.ReadByte()
-                    Hex1 = Convert.ToDouble(Byte1)
-                    hexText1 = Hex(Hex1)
+                    hexText1 = Hex(Byte1)
                     BReader.BaseStream.Seek(((i * 228) + 808 + 1), 0)
                     Byte2 = BReader.ReadByte()
-                    Hex2 = Convert.ToDouble(Byte2)
-                    hexText2 = Hex(Hex2)
+                    hexText2 = Hex(Byte2)
                     BReader.BaseStream.Seek(((i * 228) + 808 + 2), 0)
                     Byte3 = BReader.ReadByte()
-                    Hex3 = Convert.ToDouble(Byte3)
-                    hexText3 = Hex(Hex3)
+                    hexText3 = Hex(Byte3)
                     BReader.BaseStream.Seek(((i * 228) + 808 + 3), 0)
                     Byte4 = BReader.ReadByte()
-                    Hex4 = Convert.ToDouble(Byte4)
-                    hexText4 = Hex(Hex4)
+                    hexText4 = Hex(Byte4)
                     ' The Index column shows the 1-based record number i. The other handlers take i-1
                     ' from it for offsets, so they find the row's record in any order.
                     ListView_Players.Items.Add(i)
                     ListView_Players.Items(i - 1).SubItems.Add("")
                     ListView_Players.Items(i - 1).SubItems.Add("")
-                    name1 = Convert.ToString(hexText1.Length)
-                    name2 = Convert.ToString(hexText2.Length)
-                    name3 = Convert.ToString(hexText3.Length)
-                    name4 = Convert.ToString(hexText4.Length)
 
                     ' Hex drops the leading zero of bytes below 0x10, so one-digit results are padded
                     ' to two digits. Without the padding, the bytes 05 01 would join as "15" instead
                     ' of "0105".
-                    If name1 = "1" Then
+                    If hexText1.Length = 1 Then
                         hexText1 = "0" + hexText1
                     End If
-                    If name2 = "1" Then
+                    If hexText2.Length = 1 Then
                         hexText2 = "0" + hexText2
                     End If
 
-                    If name3 = 1 Then
+                    If hexText3.Length = 1 Then
                         hexText3 = "0" + hexText3
                     End If
-                    If name4 = "1" Then
+                    If hexText4.Length = 1 Then
                         hexText4 = "0" + hexText4
                     End If
                     ' The bytes are joined high byte first, which reads the little-endian value. For
@@ -257,9 +234,7 @@ Public Class Form1
         ' open.
         BReader.Close()
         TextBox1.Text = (pasteIndex * 228) + 1040
-        Dim writePath As String
-        writePath = "Edit.bin.temp"
-        Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(writePath, FileMode.Open))
+        Dim BWriter As BinaryWriter = New BinaryWriter(File.Open(tempPath, FileMode.Open))
         BWriter.BaseStream.Seek(((pasteIndex * 228) + 1040), 0)
         BWriter.Write(data)
         ' Only the name column is updated, because the id bytes are not copied.
@@ -307,7 +282,7 @@ Public Class Form1
             Dim i As Integer
             Dim tempPath, playerIndex, exportFolder, playerId As String
             i = ListView_Players.SelectedItems.Count
-            Dim firstTempPath, extension, exportFile, firstIndex As String
+            Dim extension, exportFile, firstIndex As String
             If i > 1 Then
                 ' The upper bound is evaluated once, so reusing i as the counter works. After the
                 ' loop i is the selection count plus 1. That is why the status shows i - 1 and why
@@ -335,8 +310,8 @@ Public Class Form1
             End If
             If i = 1 Then
                 firstIndex = ListView_Players.SelectedItems.Item(0).Text - 1
-                firstTempPath = "Edit.bin.temp"
-                Dim BReader As BinaryReader = New BinaryReader(File.Open(firstTempPath, FileMode.Open))
+                tempPath = "Edit.bin.temp"
+                Dim BReader As BinaryReader = New BinaryReader(File.Open(tempPath, FileMode.Open))
                 BReader.BaseStream.Seek(((firstIndex * 228) + 1040), 0)
                 Dim data() As Byte
                 data = BReader.ReadBytes(224)
