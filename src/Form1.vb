@@ -29,7 +29,7 @@ Public Class Form1
             ListView_Players.BeginUpdate()
             TextBox_Path.Text = filePath
             playerCount = 8171
-            For i = 1 To 8171
+            For i = 1 To playerCount
 
                 BReader.BaseStream.Seek(((i * 228) + 808), 0)
                 Byte1 = BReader.ReadByte()
@@ -136,7 +136,7 @@ Public Class Form1
                 ' The last record's name ends at byte 1,863,872, so a shorter file makes ReadByte or
                 ' ReadBytes run past the end. Finally still closes the working copy and redraws the
                 ' list.
-                For i = 1 To 8171
+                For i = 1 To playerCount
                     BReader.BaseStream.Seek(((i * 228) + 808), 0)
                     Byte1 = BReader.ReadByte()
                     hexText1 = Hex(Byte1)
@@ -276,7 +276,7 @@ Public Class Form1
     ''' </summary>
     Private Sub ExportPlayerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportPlayerToolStripMenuItem.Click
         If TextBox_ExportPlayerPath.Text = "" Then
-            MsgBox("You Must Select 'Players Export Path' First", 0, "Notic")
+            MsgBox("You Must Select 'Players Export Path' First", MsgBoxStyle.OkOnly, "Notic")
         End If
         If TextBox_ExportPlayerPath.Text <> "" Then
             Dim i As Integer
