@@ -338,7 +338,7 @@ Public Class Form1
             ContextMenuStrip1.Items.Item(1).Enabled = False
         End If
 
-        If TextBox_Copying.Text <> "" And TextBox_Copying.Text <> "" Then
+        If TextBox_Copying.Text <> "" Then
             ContextMenuStrip1.Items.Item(1).Enabled = True
         End If
         If ListView_Players.SelectedItems.Count = 1 Then
